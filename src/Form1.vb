@@ -54,6 +54,12 @@ Public Class Form1
             ' Index 0 is the program path, so index 1 is the first argument. With no argument this
             ' throws, and the empty Catch leaves the list unchanged.
             Dim myFilex As String = System.Environment.GetCommandLineArgs(1)
+            If myFilex.EndsWith(File_Extension) Then
+                Dim myFormF As New Form_OpenFast
+                myFormF.TextBox1.Text = myFilex
+                myFormF.ShowDialog()
+                myFormF.Dispose()
+            End If
             If System.IO.File.Exists(myFilex) Then
                 ' The label must hold the file's folder, since Run_Button_Process rebuilds the
                 ' full path from it.
