@@ -13,7 +13,10 @@ Public Class ExpTree
 
     Public Sub ShowTree(ByVal myDriveType As DriveType)
         For Each myDrive As DriveInfo In DriveInfo.GetDrives()
-            If myDrive.DriveType = myDriveType AndAlso myDrive.IsReady Then AddFolder(Nodes, myDrive.Name)
+            ' The root "/" stands as "/.", so that its subfolders' FullPath reads "/./tmp": Mono takes
+            ' "//tmp" for a network path.
+            Dim myText As String = If(myDrive.Name = PathSeparator, PathSeparator & ".", myDrive.Name)
+            If myDrive.DriveType = myDriveType AndAlso myDrive.IsReady Then AddFolder(Nodes, myText)
         Next
     End Sub
 
