@@ -5,7 +5,8 @@ Public Class CryptTests
         {"b.bin", Enumerable.Range(0, 10000).Select(Function(i) CByte(i * 7 Mod 256)).ToArray()}}
 
     ''' <summary>
-    ''' Form1 with a new folder of a.txt and b.bin (larger than the 4096-byte buffer) shown in its list.
+    ''' Form1 in Auto Mode with a new folder of a.txt and b.bin (larger than the 4096-byte buffer) in
+    ''' its list.
     ''' </summary>
     Private Function ShowFiles(ByVal ParamArray answers() As String) As Form1
         myDir = Ui.NewFolder()
@@ -23,37 +24,24 @@ Public Class CryptTests
     End Function
 
     <Fact>
-    Public Sub EncryptsSelectedFilesAndDecryptsThemBack()
+    Public Sub EncryptsSelectedFilesAndDecryptsThemOnlyWithThePassword()
         Ui.Run(Sub()
                    Dim myForm As Form1 = ShowFiles()
-                   myForm.TextBoxPw.Text = "geheim"
-                   Ui.SelectAll(myForm)
-                   myForm.ButtonProcess.PerformClick()
+                   Ui.RunOnAll(myForm, "geheim")
                    Assert.Equal({"a.txt.ef1", "b.bin.ef1"}, FileNames())
                    For Each myFile In myFiles
                        Assert.NotEqual(myFile.Value, File.ReadAllBytes(Path.Combine(myDir, myFile.Key & ".ef1")))
                    Next
                    Assert.Equal({"a.txt.ef1", "b.bin.ef1"}, Ui.ListedNames(myForm).OrderBy(Function(n) n))
+                   Ui.RunOnAll(myForm, "falsch")
+                   Assert.Equal({"a.txt.ef1", "b.bin.ef1"}, FileNames())
+                   myForm.TextBoxPw.Text = "geheim"
                    Ui.SelectAll(myForm)
                    Ui.Raise(myForm.ListView1, "OnDoubleClick", EventArgs.Empty)
                    Assert.Equal({"a.txt", "b.bin"}, FileNames())
                    For Each myFile In myFiles
                        Assert.Equal(myFile.Value, File.ReadAllBytes(Path.Combine(myDir, myFile.Key)))
                    Next
-               End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub WrongPasswordLeavesTheEf1FileAndNoOutput()
-        Ui.Run(Sub()
-                   Dim myForm As Form1 = ShowFiles()
-                   myForm.TextBoxPw.Text = "geheim"
-                   Ui.SelectAll(myForm)
-                   myForm.ButtonProcess.PerformClick()
-                   myForm.TextBoxPw.Text = "falsch"
-                   Ui.SelectAll(myForm)
-                   myForm.ButtonProcess.PerformClick()
-                   Assert.Equal({"a.txt.ef1", "b.bin.ef1"}, FileNames())
                End Sub)
     End Sub
 

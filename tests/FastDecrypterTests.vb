@@ -8,10 +8,8 @@ Public Class FastDecrypterTests
         File.WriteAllBytes(Path.Combine(myDir, "a.txt"), myBytes)
         Dim myForm As Form1 = Ui.StartForm1("Start!")
         Ui.ShowFolder(myForm, myDir)
-        myForm.TextBoxPw.Text = Password
         myForm.CheckBoxAutoMode.Checked = True
-        Ui.SelectAll(myForm)
-        myForm.ButtonProcess.PerformClick()
+        Ui.RunOnAll(myForm, Password)
         Return Path.Combine(myDir, "a.txt.ef1")
     End Function
 

@@ -28,18 +28,15 @@ Public Class LicenseTests
                    File.WriteAllText(Path.Combine(myDir, "a.txt"), "a")
                    Dim myForm As Form1 = Ui.StartForm1("Start!")
                    Ui.ShowFolder(myForm, myDir)
-                   myForm.TextBoxPw.Text = "geheim"
                    myForm.CheckBoxAutoMode.Checked = True
                    myForm.CheckBoxDelOrg.Checked = False
                    Form1.DemoCtr = 24
-                   Ui.SelectAll(myForm)
-                   myForm.ButtonProcess.PerformClick()
+                   Ui.RunOnAll(myForm, "geheim")
                    Assert.Equal(25, Form1.DemoCtr)
                    Assert.True(File.Exists(Path.Combine(myDir, "a.txt.ef1")))
                    File.Delete(Path.Combine(myDir, "a.txt.ef1"))
                    Ui.Answer("OK")
-                   Ui.SelectAll(myForm)
-                   myForm.ButtonProcess.PerformClick()
+                   Ui.RunOnAll(myForm, "geheim")
                    Assert.Equal({"License - Serial Nr???", "Sorry!"}, Ui.Titles)
                    Assert.False(myForm.ButtonProcess.Enabled)
                    Assert.False(File.Exists(Path.Combine(myDir, "a.txt.ef1")))

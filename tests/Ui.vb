@@ -130,6 +130,15 @@ Friend Module Ui
         Return myForm.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
     End Function
 
+    ''' <summary>
+    ''' Selects every listed file, enters the password and presses "Do!".
+    ''' </summary>
+    Sub RunOnAll(ByVal myForm As Form1, ByVal myPassword As String)
+        SelectAll(myForm)
+        myForm.TextBoxPw.Text = myPassword
+        myForm.ButtonProcess.PerformClick()
+    End Sub
+
     Sub SelectAll(ByVal myForm As Form1)
         For Each myLV As ListViewItem In myForm.ListView1.Items
             myLV.Selected = True
