@@ -11,8 +11,12 @@ Public Class SortBySize
     End Sub
 
     Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
-        Dim myResult As Integer = Long.Parse(CType(x, ListViewItem).SubItems(1).Text).CompareTo(Long.Parse(CType(y, ListViewItem).SubItems(1).Text))
+        Dim myResult As Integer = SortKey(CType(x, ListViewItem)).CompareTo(SortKey(CType(y, ListViewItem)))
         If myOrder = SortOrder.Descending Then Return -myResult
         Return myResult
+    End Function
+
+    Protected Overridable Function SortKey(ByVal myLV As ListViewItem) As IComparable
+        Return Long.Parse(myLV.SubItems(1).Text)
     End Function
 End Class
