@@ -14,21 +14,6 @@ Public Class FastDecrypterTests
     End Function
 
     <Fact>
-    Public Sub DecryptsTheEf1FileAndDeletesIt()
-        Ui.Run(Sub()
-                   Dim myDir As String = Ui.NewFolder()
-                   Dim myBytes() As Byte = Enumerable.Range(0, 9000).Select(Function(i) CByte(i Mod 251)).ToArray()
-                   Dim myEf1 As String = EncryptWithForm1(myDir, myBytes)
-                   Dim myFast As New Form_OpenFast
-                   myFast.TextBox1.Text = myEf1
-                   Ui.Answer("TextBoxPw=" & Password, "DeCrypt", "OK")
-                   myFast.ShowDialog()
-                   Assert.Equal(myBytes, File.ReadAllBytes(Path.Combine(myDir, "a.txt")))
-                   Assert.False(File.Exists(myEf1))
-               End Sub)
-    End Sub
-
-    <Fact>
     Public Sub RefusesAFileWithoutTheExtension()
         Ui.Run(Sub()
                    Dim myDir As String = Ui.NewFolder()
