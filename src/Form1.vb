@@ -169,6 +169,10 @@ Public Class Form1
 
         Dim myResSuccess As Boolean
 
+        If System.IO.File.Exists(myFileDECRYPTED) Then
+            Dim mbRES As DialogResult = MessageBox.Show("Datei existiert! Überschreiben?", "Decrypt File", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+            If mbRES = DialogResult.No Then Exit Sub
+        End If
         myResSuccess = AE_Secure.DecryptFile(myFile, myFileDECRYPTED, Form1.KeyAddon & TextBoxPw.Text, 4096)
         If CheckBoxAutoMode.Checked = False Then MessageBox.Show("Entschlüsseln: " & myResSuccess, myFile)
         If myResSuccess = False Then
@@ -260,9 +264,12 @@ Public Class Form1
     End Sub
     Private Sub ListView1_DragDrop(sender As Object, e As DragEventArgs) Handles ListView1.DragDrop
         Dim files() As String = DirectCast(e.Data.GetData(DataFormats.FileDrop), String())
+        If files Is Nothing Then Exit Sub
         Dim i As Integer = 0  '   Alle anzeigen 
 
         For j As Integer = i To files.Length - 1
+            ' Dropped folders are skipped; only files are listed.
+            If Not System.IO.File.Exists(files(j)) Then Continue For
             '
             '   Geht so nicht, da der pathname auch immer mitgeliefert wird!
             '
@@ -322,5 +329,6 @@ Public Class Form1
         Dim myForm As New FormAbout
 
         myForm.ShowDialog()
+        myForm.Dispose()
     End Sub
 End Class

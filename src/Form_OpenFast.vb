@@ -46,6 +46,9 @@ Public Class Form_OpenFast
         lx = FileNameIn.Substring(0, FileNameIn.Length - 4)
         ' This drops the four-character extension checked above, so "a.txt.xyz" becomes "a.txt".
         FileNameOut = lx
+        If IO.File.Exists(FileNameOut) Then
+            If MessageBox.Show("Datei existiert! Überschreiben?", "Decrypt", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
+        End If
 
         Erg = AE_Secure.DecryptFile(FileNameIn, FileNameOut, Form1.KeyAddon & TextBoxPw.Text, 4096)
         MsgBox(Erg.ToString)

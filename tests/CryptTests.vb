@@ -48,14 +48,17 @@ Public Class CryptTests
     <Fact>
     Public Sub ExistingTargetIsKeptWhenOverwriteIsDeclined()
         Ui.Run(Sub()
-                   Dim myForm As Form1 = ShowFiles("No")
+                   Dim myForm As Form1 = ShowFiles("No", "No")
                    File.WriteAllText(Path.Combine(myDir, "a.txt.ef1"), "alt")
                    myForm.TextBoxPw.Text = "geheim"
-                   myForm.ListView1.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "a.txt").Selected = True
-                   myForm.ButtonProcess.PerformClick()
-                   Assert.Equal({"License - Serial Nr???", "Encrypt File"}, Ui.Titles)
+                   For Each myName As String In {"a.txt", "a.txt.ef1"}
+                       myForm.ListView1.SelectedItems.Clear()
+                       myForm.ListView1.Items.Cast(Of ListViewItem).First(Function(i) i.Text = myName).Selected = True
+                       myForm.ButtonProcess.PerformClick()
+                   Next
+                   Assert.Equal({"License - Serial Nr???", "Encrypt File", "Decrypt File"}, Ui.Titles)
                    Assert.Equal("alt", File.ReadAllText(Path.Combine(myDir, "a.txt.ef1")))
-                   Assert.True(File.Exists(Path.Combine(myDir, "a.txt")))
+                   Assert.Equal(myFiles("a.txt"), File.ReadAllBytes(Path.Combine(myDir, "a.txt")))
                End Sub)
     End Sub
 

@@ -14,20 +14,24 @@ Public Class FastDecrypterTests
     End Function
 
     <Fact>
-    Public Sub RefusesAFileWithoutTheExtension()
+    Public Sub RefusesAFileWithoutTheExtensionAndKeepsAnExistingTarget()
         Ui.Run(Sub()
                    Dim myDir As String = Ui.NewFolder()
                    Dim myFile As String = Path.Combine(myDir, "a.txt.zip")
                    File.WriteAllText(myFile, "kein ef1")
+                   File.WriteAllText(Path.Combine(myDir, "a.txt"), "Original")
+                   File.WriteAllText(Path.Combine(myDir, "a.txt.ef1"), "alt")
                    Dim myFast As New Form_OpenFast
                    myFast.TextBox1.Text = myFile
                    myFast.TextBoxPw.Text = Password
                    myFast.Show()
-                   Ui.Answer("OK")
+                   Ui.Answer("OK", "No")
                    myFast.Button4.PerformClick()
-                   Assert.Equal({"Decrypt"}, Ui.Titles)
-                   Assert.Equal({"a.txt.zip"}, Directory.GetFiles(myDir).Select(AddressOf Path.GetFileName))
+                   myFast.TextBox1.Text = Path.Combine(myDir, "a.txt.ef1")
+                   myFast.Button4.PerformClick()
+                   Assert.Equal({"Decrypt", "Decrypt"}, Ui.Titles)
                    Assert.Equal("kein ef1", File.ReadAllText(myFile))
+                   Assert.Equal("Original", File.ReadAllText(Path.Combine(myDir, "a.txt")))
                End Sub)
     End Sub
 

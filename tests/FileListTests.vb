@@ -60,7 +60,9 @@ Public Class FileListTests
                        File.WriteAllText(myFile, "x")
                    Next
                    Dim myForm As Form1 = Ui.StartForm1("Start!")
-                   Dim myData As New DataObject(DataFormats.FileDrop, myFiles)
+                   Dim myFolder As String = Path.Combine(myDir, "Ordner")
+                   Directory.CreateDirectory(myFolder)
+                   Dim myData As New DataObject(DataFormats.FileDrop, {myFolder}.Concat(myFiles).ToArray())
                    Ui.Raise(myForm.ListView1, "OnDragEnter", New DragEventArgs(myData, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None))
                    Ui.Raise(myForm.ListView1, "OnDragDrop", New DragEventArgs(myData, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
                    Assert.Equal({"a.txt", "b.txt"}, Ui.ListedNames(myForm))
