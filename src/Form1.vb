@@ -315,7 +315,7 @@ Public Class Form1
             End Try
         End If
     End Sub
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles ButtonFilterOff.Click
+    Private Sub ButtonFilterOff_Click(sender As Object, e As EventArgs) Handles ButtonFilterOff.Click
         Try
             Form1.myFilter = ""
             Button1.BackColor = Color.Transparent
