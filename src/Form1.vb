@@ -192,11 +192,6 @@ Public Class Form1
     End Sub
     Private Sub Update_Dir(ByVal myPath As String)
 
-        Dim myStr As String = ""
-        '
-        '       Filter?
-        '
-        If String.IsNullOrEmpty(myFilter) = False Then myStr = myFilter
         Cursor = Cursors.WaitCursor
         ListView1.BeginUpdate()
         ListView1.Items.Clear()
@@ -211,7 +206,7 @@ Public Class Form1
             '
             '       Dateien anzeigen
             '
-            If String.IsNullOrEmpty(myStr) = True Then
+            If String.IsNullOrEmpty(myFilter) = True Then
                 For Each fi As FileInfo In myDirInfo.GetFiles()
                     Dim myLV As New ListViewItem(fi.Name, "file")
                     myLV.SubItems.Add(fi.Length.ToString())
@@ -225,7 +220,7 @@ Public Class Form1
                 '
                 For Each fi As FileInfo In myDirInfo.GetFiles()
                     ' EndsWith here is case-sensitive, so ".EF1" is not listed under the filter.
-                    If fi.Name.EndsWith(myStr) Then
+                    If fi.Name.EndsWith(myFilter) Then
                         Dim myLV As New ListViewItem(fi.Name, "file")
                         myLV.SubItems.Add(fi.Length.ToString())
                         myLV.SubItems.Add(fi.CreationTime.ToString("dd.MM.yyyy"))
@@ -265,9 +260,8 @@ Public Class Form1
     Private Sub ListView1_DragDrop(sender As Object, e As DragEventArgs) Handles ListView1.DragDrop
         Dim files() As String = DirectCast(e.Data.GetData(DataFormats.FileDrop), String())
         If files Is Nothing Then Exit Sub
-        Dim i As Integer = 0  '   Alle anzeigen 
 
-        For j As Integer = i To files.Length - 1
+        For j As Integer = 0 To files.Length - 1  '   Alle anzeigen
             ' Dropped folders are skipped; only files are listed.
             If Not System.IO.File.Exists(files(j)) Then Continue For
             '
