@@ -19,16 +19,16 @@ Public Class Form_OpenFast
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Dim lx, FileNameIn, FileNameOut As String
+        Dim FileExt, FileNameIn, FileNameOut As String
         Dim Erg As Boolean
 
         FileNameIn = TextBox1.Text
         Try
             ' This throws, and the catch reports it, when the name has no dot or fewer than three
             ' characters after the last dot. The comparison is case-sensitive.
-            lx = FileNameIn.Substring(FileNameIn.LastIndexOf("."c), 4)
+            FileExt = FileNameIn.Substring(FileNameIn.LastIndexOf("."c), 4)
 
-            If lx <> Form1.File_Extension Then
+            If FileExt <> Form1.File_Extension Then
                 MessageBox.Show("EF Kennung fehlt! Decryption nicht möglich.", "Decrypt", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
@@ -43,9 +43,8 @@ Public Class Form_OpenFast
         End If
 
         ' Checks passed so Decrypt
-        lx = FileNameIn.Substring(0, FileNameIn.Length - 4)
-        ' This drops the four-character extension checked above, so "a.txt.xyz" becomes "a.txt".
-        FileNameOut = lx
+        ' This drops the four-character extension checked above, so "a.txt.ef1" becomes "a.txt".
+        FileNameOut = FileNameIn.Substring(0, FileNameIn.Length - 4)
         If IO.File.Exists(FileNameOut) Then
             If MessageBox.Show("Datei existiert! Überschreiben?", "Decrypt", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
         End If
