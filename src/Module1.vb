@@ -27,7 +27,7 @@ Module Module1
     Function Check_Password(ByVal tb1 As System.Windows.Forms.TextBox) As Boolean
         If String.IsNullOrEmpty(tb1.Text) Then
             Dim ColorTemp As System.Drawing.Color
-            Dim aPW As String : aPW = InputBox("Bitte Passwort eingeben:", "")
+            Dim aPW As String = InputBox("Bitte Passwort eingeben:", "")
             If Not String.IsNullOrEmpty(aPW) Then
                 tb1.Text = aPW
                 Return True
